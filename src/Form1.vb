@@ -422,6 +422,43 @@ Public Class Form1
 
     End Sub
 
+    ''' <summary>
+    ''' While a tool is active, a left press fixes the next outline point and a right press ends
+    ''' the outline; MouseUp and Paint finish the work. With no tool active, a left press places
+    ''' the marker of the chromosome selected in the Data box, in image pixels.
+    ''' </summary>
+    Private Sub Picture_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If operate = "survey" Or operate = "size" Then
+            If e.Button = Windows.Forms.MouseButtons.Left Then
+                If down Then ln = ln + 1
+                lp(ln) = e.Location
+                down = True : lleft = True : lf = True
+            ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
+                lleft = False
+            End If
+        ElseIf e.Button = Windows.Forms.MouseButtons.Left Then
+            PicPoint(infoform.ListBox1.SelectedIndex) = New Point(CInt(e.X / picsize), CInt(e.Y / picsize))
+            Picture.Refresh()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The open point follows the pointer while a tool is active; the repaint also finishes an
+    ''' outline that a right press ended.
+    ''' </summary>
+    Private Sub Picture_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If operate = "survey" Or operate = "size" Then
+            If down Then
+                lp(ln + 1) = e.Location
+                lf = False
+            End If
+            Picture.Refresh()
+        End If
+        If MenuItem19.Checked Then
+            Me.Text = "Karyotype Analysis 1.5   X=" & CInt(e.X / picsize) & "  Y=" & CInt(e.Y / picsize)
+        End If
+    End Sub
+
     Private Sub openjpg()
         Dim openpicture As New OpenFileDialog
         openpicture.Filter = "JPEG Files(*.jpg)|*.jpg;*.JPG|ALL Files(*.*)|*.*"

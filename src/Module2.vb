@@ -112,7 +112,6 @@ Module Module2
                 bSeq = i
                 i = 0
                 ' A zero ID_p marks a chromosome as used; its distance is zero and sorts first.
-                ID_p(bSeq) = 0
 
                 For j = 1 To num
                     If ID_p(j) = 0 Then
@@ -121,6 +120,8 @@ Module Module2
                         dist(j) = Math.Pow((ID_p(bSeq) - ID_p(j)) ^ 2 + (id_p1(bSeq) - id_p1(j)) ^ 2, 0.5)
                     End If
                 Next j
+                ' The first chromosome is marked only now, so the distances are measured from it.
+                ID_p(bSeq) = 0
 
                 temp(1) = 0
                 ' After the sort, the (t-1)*times+1 used entries lead, so offsets 2 to times pick
