@@ -88,13 +88,13 @@ Partial Public Class Form2
         '
         Me.ToolBarButton4.ImageIndex = 3
         Me.ToolBarButton4.Name = "ToolBarButton4"
-        Me.ToolBarButton4.Text = "Zoom out"
+        Me.ToolBarButton4.Text = "Zoom in"
         '
         'ToolBarButton5
         '
         Me.ToolBarButton5.ImageIndex = 4
         Me.ToolBarButton5.Name = "ToolBarButton5"
-        Me.ToolBarButton5.Text = "Zoom in"
+        Me.ToolBarButton5.Text = "Zoom out"
         '
         'ToolBarButton6
         '
