@@ -73,10 +73,12 @@ Module Module1
             PicPoint(i) = Point.Empty
         Next
         num = 1
-        For Each items As IList In New IList() {infoform.ListBox1.Items, Paintform.CheckedListBox1.Items}
-            Do While items.Count > 1
-                items.RemoveAt(1)
-            Loop
+        ' Cleared whole and given the heading back: Mono's ListBox fails to repaint when a
+        ' scrolled list loses its items one by one.
+        For Each list As ListBox In New ListBox() {infoform.ListBox1, Paintform.CheckedListBox1}
+            Dim heading As Object = list.Items(0)
+            list.Items.Clear()
+            list.Items.Add(heading)
         Next
         Rangeform.RichTextBox1.Clear()
         Paintform.RichTextBox1.Clear()

@@ -32,6 +32,7 @@ Public MustInherit Class ProgramTest
         infoform.ListBox1.Items.Add("1")
         infoform.ListBox1.SelectedIndex = 1
         Paintform.CheckedListBox1.Items.Add("1")
+        StaffForm.ComboBox1.SelectedIndex = 0
         picsize = 1
         Staff = 1
         times = 2

@@ -40,6 +40,7 @@ Public Class MeasureTests
 
     <Test>
     Public Sub DataBoxStoresTheValueForTheSelectedChromosome()
+        infoform.Show()
         infoform.TextBox1.Text = "12.5"
         infoform.Button1.PerformClick()
         infoform.TextBox1.Text = "4"
