@@ -26,7 +26,6 @@ Partial Class Form5
         Me.RichTextBox1.Name = "RichTextBox1"
         Me.RichTextBox1.TabIndex = 0
         Me.RichTextBox1.Text = ""
-        Me.RichTextBox1.WordWrap = False
         '
         'Form5
         '
