@@ -25,10 +25,14 @@ Public Class Form3
     ''' heading stores nothing.
     ''' </summary>
     Private Sub StoreValue(ByVal arm() As Single, ByVal box As TextBox)
-        If ListBox1.SelectedIndex > 0 Then
-            arm(ListBox1.SelectedIndex) = CSng(TextBox1.Text)
-            box.Text = TextBox1.Text
-        End If
+        Try
+            If ListBox1.SelectedIndex > 0 Then
+                arm(ListBox1.SelectedIndex) = CSng(TextBox1.Text)
+                box.Text = TextBox1.Text
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

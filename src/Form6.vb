@@ -23,7 +23,13 @@ Public Class Form6
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ListView1.Items.Add(TextBox1.Text).Tag = CSng(TextBox2.Text)
+        Try
+            ' The value is read first, so that every entry in the list has its Tag.
+            Dim value As Single = CSng(TextBox2.Text)
+            ListView1.Items.Add(TextBox1.Text).Tag = value
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click

@@ -140,6 +140,8 @@ Module Module1
             If shortarm(c) = 0 Then k = 6
             Rangeform.RichTextBox1.AppendText(vbLf & group & vbTab & c & vbTab & longarm(c).ToString("F2") & vbTab & shortarm(c).ToString("F2") & vbTab & (longarm(c) + shortarm(c)).ToString("F2") & vbTab & ((longarm(c) + shortarm(c)) / sumarm * 100).ToString("F2") & vbTab & ratio.ToString("F2") & vbTab & typestr(k))
         Next
+        ' The window opens on the table's first column.
+        Rangeform.RichTextBox1.Select(0, 0)
     End Sub
 
     ''' <summary>
@@ -149,10 +151,17 @@ Module Module1
     Public Sub ReRange()
         Dim groups As Integer = (num - bchrom - suichrom) \ times
         Dim old() As Integer = CType(Range.Clone(), Integer())
-        ' OrderByDescending keeps groups of equal length in their order.
-        Dim order() As Integer = Enumerable.Range(0, groups).OrderByDescending(Function(g) Enumerable.Range(g * times + 1, times).Sum(Function(p) longarm(old(p)) + shortarm(old(p)))).ToArray()
-        For g As Integer = 0 To groups - 1
-            For m As Integer = 1 To times
+        Dim order(groups), g, m As Integer
+        Dim keys(groups) As Single
+        For g = 0 To groups - 1
+            order(g) = g
+            For m = 1 To times
+                keys(g) += longarm(old(g * times + m)) + shortarm(old(g * times + m))
+            Next
+        Next
+        Array.Sort(keys, order, 0, groups, upper)
+        For g = 0 To groups - 1
+            For m = 1 To times
                 Range(g * times + m) = old(order(g) * times + m)
             Next
         Next
@@ -164,7 +173,7 @@ Module Module1
     ''' within the groups. The split as it stands is tried first and kept on a tie.
     ''' </summary>
     Public Sub xAnaly()
-        Dim k, j, p, q, mask, best As Integer
+        Dim k, j, p, q, mask, best, bits As Integer
         Dim cost, least As Double
         For k = 1 To num \ 4 - 1
             Dim id(8) As Integer
@@ -178,7 +187,11 @@ Module Module1
             ' Bit j - 1 of mask puts window entry j into the first group, which always holds
             ' entry 1; that leaves the 35 splits.
             For mask = 1 To 255 Step 2
-                If (From b In Enumerable.Range(0, 8) Where (mask >> b And 1) = 1).Count() = 4 Then
+                bits = 0
+                For j = 0 To 7
+                    bits += mask >> j And 1
+                Next j
+                If bits = 4 Then
                     cost = 0
                     For p = 1 To 7
                         For q = p + 1 To 8

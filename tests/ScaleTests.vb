@@ -35,6 +35,21 @@ Public Class ScaleTests
     End Sub
 
     <Test>
+    Public Sub AddWithoutAValueAddsNoEntryAndSavingKeepsTheRest()
+        StaffForm.Show()
+        StaffForm.ListView1.Items.Clear()
+        StaffForm.ListView1.Items.Add("40x").Tag = 0.25F
+        StaffForm.TextBox1.Text = "10x"
+        StaffForm.TextBox2.Text = ""
+        Using answer As New Dialogs()
+            StaffForm.Button1.PerformClick()
+        End Using
+        Assert.AreEqual(1, StaffForm.ListView1.Items.Count)
+        Hand(Mainform, "SaveSet")
+        Assert.AreEqual({"STARF;", "40x;0.25", "END STARF;"}, IO.File.ReadAllLines("Setting.ini"))
+    End Sub
+
+    <Test>
     Public Sub PollenListSavedAndLoadedBack()
         Dim file As String = TempFile("leaf.txt")
         PollenForm.Show()
