@@ -46,7 +46,7 @@ Public Class Form1
                         StaffForm.ListView1.Items.Add(sl(0))
                         StaffForm.ListView1.Items(StaffForm.ListView1.Items.Count - 1).Tag = CType(sl(1), Object)
                         If strline.ToUpper <> "END STARF;" Then strline = ts.ReadLine
-                    Loop Until strline.ToUpper = "END STARF;" Or strline Is Nothing
+                    Loop Until strline Is Nothing OrElse strline.ToUpper = "END STARF;"
                 End If
             End If
             strline = ts.ReadLine()
@@ -201,6 +201,7 @@ Public Class Form1
             End If
         End If
         PaintDC.DrawString(CType(StaffForm.NumericUpDown1.Value.ToString + StaffForm.ComboBox1.SelectedItem, String), font, drawBrush, 2, 15)
+        font.Dispose() : greenpen.Dispose()
         If MenuItem20.Checked Then
             Dim g As Graphics = e.Graphics
             g.SmoothingMode = SmoothingMode.HighSpeed
@@ -297,6 +298,7 @@ Public Class Form1
                             pp(1) = lp(ln + 1)
                             pp(2) = lp(ln)
                             e.Graphics.FillPolygon(tbrush1, pp, tfill)
+                            tbrush.Dispose() : tbrush1.Dispose()
                         End If
                     End If
                 Else
@@ -309,6 +311,7 @@ Public Class Form1
                             tp(i) = lp(i)
                         Next
                         e.Graphics.FillPolygon(tbrush, tp, tfill)
+                        tbrush.Dispose()
                     End If
                     down = False : lf = True
                     operate = "NULL"
@@ -323,6 +326,7 @@ Public Class Form1
                     g.DrawString(Str(k1), myFont, drawBrush, CType(PicPoint(k1).X * picsize, Single), CType(PicPoint(k1).Y * picsize, Single))
                 End If
             Next k1
+            myFont.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -552,10 +556,11 @@ Public Class Form1
                     For i = 1 To num
                         strline = ts.ReadLine
                         ' A data block shorter than NUM runs into the "Analyse;" header. Parsing
-                        ' stops there and num is cut down.
+                        ' stops there and num is cut down to the rows read.
                         If strline.ToUpper.StartsWith("ANALYSE;") Then
                             MsgBox("Bad Format!")
-                            num = i
+                            num = i - 1
+                            ts.Close()
                             Exit Sub
                         End If
                         sl = strline.Split(New Char() {";"})
@@ -805,8 +810,7 @@ Public Class Form1
     Private Sub MenuItem13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem13.Click
         infoform.TopMost = False
         Toolform.TopMost = False
-        ColorDialog1.ShowDialog()
-        colorpen.Color = ColorDialog1.Color
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then colorpen.Color = ColorDialog1.Color
         infoform.TopMost = True
         Toolform.TopMost = True
     End Sub
@@ -915,8 +919,7 @@ Public Class Form1
     Private Sub MenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem16.Click
         infoform.TopMost = False
         Toolform.TopMost = False
-        ColorDialog1.ShowDialog()
-        drawBrush.Color = ColorDialog1.Color
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then drawBrush.Color = ColorDialog1.Color
         infoform.TopMost = True
         Toolform.TopMost = True
         Picture.Refresh()
@@ -999,7 +1002,7 @@ Public Class Form1
                 infoform.TopMost = False
                 Toolform.TopMost = False
                 Dim savefile As New SaveFileDialog
-                savefile.Filter = "PNG Files(*.png)|*.png;*.PNG|JPEG Files(*.png)|*.jpg;*.JPG|Bitmap Files(*.bmp)|*.bmp;*.BMP|ALL Files(*.*)|*.*"
+                savefile.Filter = "PNG Files(*.png)|*.png;*.PNG|JPEG Files(*.jpg)|*.jpg;*.JPG|Bitmap Files(*.bmp)|*.bmp;*.BMP|ALL Files(*.*)|*.*"
                 savefile.FileName = ""
                 savefile.DefaultExt = ".png"
                 savefile.CheckPathExists = True
@@ -1013,10 +1016,10 @@ Public Class Form1
                             TempGrap.DrawString(Str(k1), myFont, drawBrush, PicPoint(k1).X, PicPoint(k1).Y)
                         End If
                     Next k1
-                    ' With no format given, the image keeps its loaded format whatever extension
-                    ' is typed.
-                    temppicture.Save(savefile.FileName)
+                    ' All Files keeps the image's loaded format.
+                    temppicture.Save(savefile.FileName, {Imaging.ImageFormat.Png, Imaging.ImageFormat.Jpeg, Imaging.ImageFormat.Bmp, temppicture.RawFormat}(savefile.FilterIndex - 1))
                 End If
+                TempGrap.Dispose() : temppicture.Dispose()
                 infoform.TopMost = True
                 Toolform.TopMost = True
             Else
@@ -1037,7 +1040,7 @@ Public Class Form1
             infoform.TopMost = False
             Toolform.TopMost = False
             Dim savefile As New SaveFileDialog
-            savefile.Filter = "PNG Files(*.png)|*.png;*.PNG|JPEG Files(*.png)|*.jpg;*.JPG|Bitmap Files(*.bmp)|*.bmp;*.BMP|ALL Files(*.*)|*.*"
+            savefile.Filter = "PNG Files(*.png)|*.png;*.PNG|JPEG Files(*.jpg)|*.jpg;*.JPG|Bitmap Files(*.bmp)|*.bmp;*.BMP|ALL Files(*.*)|*.*"
             savefile.FileName = ""
             savefile.DefaultExt = ".png"
             savefile.CheckPathExists = True
@@ -1051,10 +1054,10 @@ Public Class Form1
                         TempGrap.DrawString(Str(k1), myFont, drawBrush, PicPoint(k1).X, PicPoint(k1).Y)
                     End If
                 Next k1
-                ' A new bitmap has no source format, so this is written as PNG data whatever
-                ' extension is chosen.
-                temppicture.Save(savefile.FileName)
+                ' All Files writes PNG data, as a new bitmap has no source format.
+                temppicture.Save(savefile.FileName, {Imaging.ImageFormat.Png, Imaging.ImageFormat.Jpeg, Imaging.ImageFormat.Bmp, Imaging.ImageFormat.Png}(savefile.FilterIndex - 1))
             End If
+            TempGrap.Dispose() : temppicture.Dispose()
             infoform.TopMost = True
             Toolform.TopMost = True
         Catch ex As Exception

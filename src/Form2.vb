@@ -83,6 +83,7 @@ Public Class Form2
                         If num > 1 Then
                             infoform.ListBox1.SelectedIndex = num - 1
                             infoform.ListBox1.Items.RemoveAt(num)
+                            Paintform.CheckedListBox1.Items.RemoveAt(num)
                             PicPoint(num).X = 0
                             PicPoint(num).Y = 0
                             Me.Refresh()

@@ -20,6 +20,7 @@ Public Class Form4
     Private Sub Panel1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel1.Paint
         ' Create a form graphics object
 
+        If formGraphics IsNot Nothing Then formGraphics.Dispose()
         formGraphics = Panel1.CreateGraphics()
         ' Set Smoothing mode to facilitate drawing smooth images
 
@@ -110,13 +111,13 @@ Public Class Form4
 
             End If
 
-            infoform.TopMost = True
-            Toolform.TopMost = True
-
         Catch ex As Exception
 
             MsgBox(ex.Message)
 
+        Finally
+            infoform.TopMost = True
+            Toolform.TopMost = True
         End Try
 
     End Sub
@@ -134,10 +135,7 @@ Public Class Form4
         Toolform.TopMost = False
 
 
-        ColorDialog1.ShowDialog()
-        ' The dialog result is ignored, so on Cancel the pen takes whatever colour the dialog last
-        ' held.
-        armPen.Color = ColorDialog1.Color
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then armPen.Color = ColorDialog1.Color
         infoform.TopMost = True
         Toolform.TopMost = True
         Panel1.Refresh()
@@ -147,8 +145,7 @@ Public Class Form4
         infoform.TopMost = False
         Toolform.TopMost = False
 
-        ColorDialog1.ShowDialog()
-        drawBrush.Color = ColorDialog1.Color
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then drawBrush.Color = ColorDialog1.Color
         infoform.TopMost = True
         Toolform.TopMost = True
         Panel1.Refresh()
@@ -158,8 +155,7 @@ Public Class Form4
         infoform.TopMost = False
         Toolform.TopMost = False
 
-        ColorDialog1.ShowDialog()
-        bPen.Color = ColorDialog1.Color
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then bPen.Color = ColorDialog1.Color
         infoform.TopMost = True
         Toolform.TopMost = True
         Panel1.Refresh()
@@ -170,8 +166,7 @@ Public Class Form4
         Toolform.TopMost = False
 
 
-        ColorDialog1.ShowDialog()
-        suiPen.Color = ColorDialog1.Color
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then suiPen.Color = ColorDialog1.Color
         infoform.TopMost = True
         Toolform.TopMost = True
         Panel1.Refresh()
@@ -185,8 +180,7 @@ Public Class Form4
         infoform.TopMost = False
         Toolform.TopMost = False
 
-        ColorDialog1.ShowDialog()
-        myPen.Color = ColorDialog1.Color
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then myPen.Color = ColorDialog1.Color
         infoform.TopMost = True
         Toolform.TopMost = True
         Panel1.Refresh()
@@ -197,8 +191,7 @@ Public Class Form4
         Toolform.TopMost = False
 
 
-        ColorDialog1.ShowDialog()
-        netPen.Color = ColorDialog1.Color
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then netPen.Color = ColorDialog1.Color
         infoform.TopMost = True
         Toolform.TopMost = True
         Panel1.Refresh()
@@ -233,8 +226,7 @@ Public Class Form4
         infoform.TopMost = False
         Toolform.TopMost = False
 
-        ColorDialog1.ShowDialog()
-        linePen.Color = ColorDialog1.Color
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then linePen.Color = ColorDialog1.Color
         infoform.TopMost = True
         Toolform.TopMost = True
         Panel1.Refresh()
@@ -252,7 +244,7 @@ Public Class Form4
 
     Private Sub MenuItem8_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem8.Click
         ' formGraphics is set only in Panel1_Paint, so the panel must have painted once before
-        ' saving. The new bitmap starts blank rather than white.
+        ' saving. The bitmap takes the panel's white, which JPEG and Bitmap files need.
         Dim tempBimap As New Bitmap(Panel1.Width, Panel1.Height, formGraphics)
         Dim tempgraphics As Graphics = Graphics.FromImage(tempBimap)
         Dim result As DialogResult
@@ -260,15 +252,17 @@ Public Class Form4
         Toolform.TopMost = False
         Dim sfd As New SaveFileDialog   '使用保存文件对话框
 
-        sfd.Filter = "PNG Files(*.png)|*.png;*.PNG|JPEG Files(*.png)|*.jpg;*.JPG|Bitmap Files(*.bmp)|*.bmp;*.BMP|ALL Files(*.*)|*.*"
+        sfd.Filter = "PNG Files(*.png)|*.png;*.PNG|JPEG Files(*.jpg)|*.jpg;*.JPG|Bitmap Files(*.bmp)|*.bmp;*.BMP|ALL Files(*.*)|*.*"
         sfd.FileName = "" '设置默认文件名
         sfd.DefaultExt = ".png" '设置文件的默认扩展名
         sfd.CheckPathExists = True '是否检查文件名合法
         result = sfd.ShowDialog()
         If result = DialogResult.OK Then
+            tempgraphics.Clear(Panel1.BackColor)
             Coordinate(tempgraphics)
-            tempBimap.Save(sfd.FileName)
+            tempBimap.Save(sfd.FileName, {Imaging.ImageFormat.Png, Imaging.ImageFormat.Jpeg, Imaging.ImageFormat.Bmp, Imaging.ImageFormat.Png}(sfd.FilterIndex - 1))
         End If
+        tempgraphics.Dispose() : tempBimap.Dispose() : sfd.Dispose()
         infoform.TopMost = True
         Toolform.TopMost = True
 
@@ -305,7 +299,7 @@ Public Class Form4
                     ' X is the chromosome's share of the total arm length, scaled by TrackBar1.
                     ' For example, arms of 5 out of a sumarm of 100 with TrackBar1 at 309 give
                     ' 15.45, which rounds to 15, so x = 35 at origin 0 and zoom 1.
-                    fidi = 20 + CType((longarm(i) + shortarm(i)) / sumarm * TrackBar1.Value, Integer) * NumericUpDown3.Value + NumericUpDown1.Value * NumericUpDown3.Value
+                    fidi = 20 + CType((longarm(i) + shortarm(i)) / sumarm * TrackBar1.Value * NumericUpDown3.Value, Integer) + NumericUpDown1.Value * NumericUpDown3.Value
 
                     ' Adding 0.001 keeps the arm ratio finite when a short arm is 0. The ratio is
                     ' divided by summod, scaled by TrackBar2 and measured upward from the baseline

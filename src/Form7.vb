@@ -42,39 +42,39 @@ Public Class Form7
         dlg.CheckPathExists = True
         Dim result As DialogResult = dlg.ShowDialog()
         If result = DialogResult.OK Then
-            Dim sr As New System.IO.StreamReader(dlg.FileName, System.Text.Encoding.GetEncoding("GB2312"))
-            ' Skips the header line that savetext writes.
-            FileLine = sr.ReadLine
-            Dim i As Integer
-            i = 0
-            Do
-                FileLine = sr.ReadLine  ' Read one line from file 
-                temp = FileLine
-                ' The final ReadLine returns Nothing, which VB compares equal to "", so it is
-                ' skipped like a blank line.
-                If temp <> "" Then
-                    i = i + 1
-                    temparray = temp.Split(vbTab)
-                    Dim j As Integer
-                    For j = 1 To 4
-                        ' Field 0 is the specimen number and is ignored; rows are numbered by
-                        ' their order in the file.
-                        Pollen(j, i) = temparray(j)
-                    Next
-                    ' clearPollen has already left item "1" in the list, so only later rows add
-                    ' items.
-                    If i > 1 Then
-                        ListBox1.Items.Add(i)
+            Using sr As New System.IO.StreamReader(dlg.FileName, System.Text.Encoding.GetEncoding("GB2312"))
+                ' Skips the header line that savetext writes.
+                FileLine = sr.ReadLine
+                Dim i As Integer
+                i = 0
+                Do
+                    FileLine = sr.ReadLine  ' Read one line from file 
+                    temp = FileLine
+                    ' The final ReadLine returns Nothing, which VB compares equal to "", so it is
+                    ' skipped like a blank line.
+                    If temp <> "" Then
+                        i = i + 1
+                        temparray = temp.Split(vbTab)
+                        Dim j As Integer
+                        For j = 1 To 4
+                            ' Field 0 is the specimen number and is ignored; rows are numbered by
+                            ' their order in the file.
+                            Pollen(j, i) = temparray(j)
+                        Next
+                        ' clearPollen has already left item "1" in the list, so only later rows add
+                        ' items.
+                        If i > 1 Then
+                            ListBox1.Items.Add(i)
+                        End If
                     End If
-                End If
-            Loop Until FileLine Is Nothing
-            ' A file with no data rows leaves PollenNUM at 0 and no selection.
-            PollenNUM = i
-            ' Clearing first makes the next assignment raise SelectedIndexChanged even when the
-            ' index is unchanged, so the text boxes show the loaded values.
-            ListBox1.ClearSelected()
-            ListBox1.SelectedIndex = PollenNUM - 1
-            sr.Close()
+                Loop Until FileLine Is Nothing
+                ' A file with no data rows leaves PollenNUM at 0 and no selection.
+                PollenNUM = i
+                ' Clearing first makes the next assignment raise SelectedIndexChanged even when the
+                ' index is unchanged, so the text boxes show the loaded values.
+                ListBox1.ClearSelected()
+                ListBox1.SelectedIndex = PollenNUM - 1
+            End Using
         End If
     End Sub
 
@@ -124,6 +124,9 @@ Public Class Form7
                     clearPollen()
             End Select
         Catch ex As Exception
+            ' A row that fails to load leaves the rows before it.
+            PollenNUM = ListBox1.Items.Count
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -131,33 +134,49 @@ Public Class Form7
         ListBox1.Items.Clear()
         ListBox1.Items.Add("1")
         PollenNUM = 1
-        ListBox1.SelectedIndex = PollenNUM - 1
         For j = 1 To 4
             For i = 1 To 256
                 Pollen(j, i) = 0
             Next
         Next
+        ListBox1.SelectedIndex = PollenNUM - 1
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        TextBox1.Text = TextBoxPollen.Text
-        ' TextBoxPollen must hold a number, since the text is converted to Single here.
-        Pollen(1, ListBox1.SelectedIndex + 1) = TextBox1.Text
+        Try
+            ' A text that is not a number is reported and leaves the value as it was.
+            Pollen(1, ListBox1.SelectedIndex + 1) = TextBoxPollen.Text
+            TextBox1.Text = TextBoxPollen.Text
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        TextBox2.Text = TextBoxPollen.Text
-        Pollen(2, ListBox1.SelectedIndex + 1) = TextBox2.Text
+        Try
+            Pollen(2, ListBox1.SelectedIndex + 1) = TextBoxPollen.Text
+            TextBox2.Text = TextBoxPollen.Text
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        TextBox3.Text = TextBoxPollen.Text
-        Pollen(3, ListBox1.SelectedIndex + 1) = TextBox3.Text
+        Try
+            Pollen(3, ListBox1.SelectedIndex + 1) = TextBoxPollen.Text
+            TextBox3.Text = TextBoxPollen.Text
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        TextBox4.Text = TextBoxPollen.Text
-        Pollen(4, ListBox1.SelectedIndex + 1) = TextBox4.Text
+        Try
+            Pollen(4, ListBox1.SelectedIndex + 1) = TextBoxPollen.Text
+            TextBox4.Text = TextBoxPollen.Text
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     Private Sub Form7_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
@@ -192,16 +211,20 @@ Public Class Form7
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Dim answer As Single
-        ' Units other than um and mm show no result.
-        Select Case StaffForm.ComboBox1.Text
-            Case "um"
-                ' Converts per square micrometre to per square millimetre: 30 stomata over an area
-                ' product of 60000 gives 30 / 60000 * 1000000 = 500.
-                answer = CSng(TextBox5.Text) / (PicArea * Staff * Staff) * 1000000
-                MsgBox("密度为: " + answer.ToString + " 个/平方毫米")
-            Case "mm"
-                answer = CSng(TextBox5.Text) / (PicArea * Staff * Staff)
-                MsgBox("密度为: " + answer.ToString + " 个/平方毫米")
-        End Select
+        Try
+            ' Units other than um and mm show no result.
+            Select Case StaffForm.ComboBox1.Text
+                Case "um"
+                    ' Converts per square micrometre to per square millimetre: 30 stomata over an area
+                    ' product of 60000 gives 30 / 60000 * 1000000 = 500.
+                    answer = CSng(TextBox5.Text) / (PicArea * Staff * Staff) * 1000000
+                    MsgBox("密度为: " + answer.ToString + " 个/平方毫米")
+                Case "mm"
+                    answer = CSng(TextBox5.Text) / (PicArea * Staff * Staff)
+                    MsgBox("密度为: " + answer.ToString + " 个/平方毫米")
+            End Select
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
     End Sub
 End Class

@@ -152,16 +152,16 @@ Module Module2
 
             If times = 2 Then
                 Do
-                    range1 = Range
+                    range1 = Range.Clone()
                     Analyse2(num)
-                Loop Until range1 Is Range
+                Loop Until range1.SequenceEqual(Range)
             End If
 
             If times = 4 Then
                 Do
-                    range1 = Range
+                    range1 = Range.Clone()
                     xAnaly()
-                Loop Until range1 Is Range
+                Loop Until range1.SequenceEqual(Range)
             End If
             num = num + bchrom + suichrom
 

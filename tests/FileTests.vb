@@ -1,5 +1,5 @@
 ''' <summary>
-''' The file jobs: .nuc and .txt files, File > New, the save refusal and Setting.ini.
+''' The file jobs: .nuc and .txt files, File > New, the save refusal, Setting.ini and the saved plot.
 ''' </summary>
 Public Class FileTests
     Inherits ProgramTest
@@ -48,7 +48,7 @@ Public Class FileTests
             Hand(Mainform, "ReadText", file)
             Assert.AreEqual({"Bad Format!"}, answer.Messages)
         End Using
-        Assert.AreEqual(2, num)
+        Assert.AreEqual(1, num)
         Assert.AreEqual(5.0F, longarm(1))
     End Sub
 
@@ -89,5 +89,21 @@ Public Class FileTests
         Assert.AreEqual(1, StaffForm.ListView1.Items.Count)
         Assert.AreEqual("Default", StaffForm.ListView1.Items(0).Text)
         Assert.AreEqual("1", StaffForm.ListView1.Items(0).Tag)
+    End Sub
+
+    <Test>
+    Public Sub PlotSavedInTheChosenFileType()
+        LoadRows("5;2", "4;1")
+        Paintform.Show()
+        Application.DoEvents()
+        Dim file As String = TempFile("plot.jpg")
+        Using answer As New Dialogs(path:=file, type:=1)
+            Hand(Paintform, "MenuItem8_Click", Nothing, EventArgs.Empty)
+        End Using
+        Paintform.Hide()
+        Assert.AreEqual({&HFF, &HD8}, IO.File.ReadAllBytes(file).Take(2).ToArray())
+        Using saved As New Bitmap(file)
+            Assert.Greater(saved.GetPixel(saved.Width - 1, 0).R, 250)
+        End Using
     End Sub
 End Class

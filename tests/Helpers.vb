@@ -81,7 +81,7 @@ End Class
 
 ''' <summary>
 ''' Answers the dialogs that the code under test opens: a message box with answer, whose text is
-''' kept in Messages, and a file dialog with path.
+''' kept in Messages, and a file dialog with path, of the file type at index type when one is given.
 ''' </summary>
 Public Class Dialogs
     Implements IDisposable
@@ -89,11 +89,13 @@ Public Class Dialogs
     Public ReadOnly Messages As New List(Of String)
     Private ReadOnly answer As DialogResult
     Private ReadOnly path As String
+    Private ReadOnly type As Integer
     Private WithEvents timer As New Timer With {.Interval = 50}
 
-    Public Sub New(Optional ByVal answer As DialogResult = DialogResult.OK, Optional ByVal path As String = Nothing)
+    Public Sub New(Optional ByVal answer As DialogResult = DialogResult.OK, Optional ByVal path As String = Nothing, Optional ByVal type As Integer = -1)
         Me.answer = answer
         Me.path = path
+        Me.type = type
         timer.Start()
     End Sub
 
@@ -106,6 +108,7 @@ Public Class Dialogs
                 Case "DialogForm"
                     Dim controls = f.Controls.Cast(Of Control)()
                     controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+                    If type >= 0 Then controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDownList).SelectedIndex = type
                     controls.OfType(Of Button)().First(Function(b) b.Text = "Save" Or b.Text = "Open").PerformClick()
             End Select
         Next

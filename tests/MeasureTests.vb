@@ -77,6 +77,7 @@ Public Class MeasureTests
         End Using
         Assert.AreEqual(1, num)
         Assert.AreEqual(2, infoform.ListBox1.Items.Count)
+        Assert.AreEqual(2, Paintform.CheckedListBox1.Items.Count)
     End Sub
 
     <Test>

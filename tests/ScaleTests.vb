@@ -79,6 +79,26 @@ Public Class ScaleTests
     End Sub
 
     <Test>
+    Public Sub PollenRowOrValueThatIsNotANumberIsReported()
+        Dim file As String = TempFile("pollen.txt", "header", "1" & vbTab & "3" & vbTab & "4" & vbTab & "1" & vbTab & "0", "2" & vbTab & "5" & vbTab & "6" & vbTab & "1" & vbTab & "0", "3" & vbTab & "x" & vbTab & "6" & vbTab & "1" & vbTab & "0")
+        PollenForm.Show()
+        Using answer As New Dialogs(DialogResult.Yes, file)
+            Press(PollenForm.ToolBarButton1)
+            Press(PollenForm.ToolBarButton3)
+            PollenForm.TextBoxPollen.Text = ""
+            PollenForm.Button1.PerformClick()
+            Assert.AreEqual(3, answer.Messages.Count)
+        End Using
+        Assert.AreEqual({"1", "2", "3"}, PollenForm.ListBox1.Items.Cast(Of Object).Select(Function(o) o.ToString()).ToArray())
+        Assert.AreEqual("0", PollenForm.TextBox1.Text)
+        PollenForm.ListBox1.SelectedIndex = 1
+        Assert.AreEqual("5", PollenForm.TextBox1.Text)
+        Press(PollenForm.ToolBarButton5)
+        Assert.AreEqual("0", PollenForm.TextBox1.Text)
+        PollenForm.Hide()
+    End Sub
+
+    <Test>
     Public Sub StomataDensityPerSquareMillimetre()
         PicArea = 60000
         PollenForm.TextBox5.Text = "30"
@@ -88,7 +108,9 @@ Public Class ScaleTests
             PollenForm.Button5.PerformClick()
             StaffForm.ComboBox1.SelectedItem = "mm"
             PollenForm.Button5.PerformClick()
-            Assert.AreEqual({"密度为: 500 个/平方毫米", "密度为: 0.0005 个/平方毫米"}, answer.Messages)
+            PollenForm.TextBox5.Text = ""
+            PollenForm.Button5.PerformClick()
+            Assert.AreEqual({"密度为: 500 个/平方毫米", "密度为: 0.0005 个/平方毫米", "Conversion from string """" to type 'Single' is not valid."}, answer.Messages)
         End Using
         PollenForm.Hide()
     End Sub
