@@ -20,7 +20,7 @@ Module Module2
 
         If chromnum > 4 Then
             Dim id(5), j, k As Integer
-            Dim ID_p(5), ID_mod(5), shortarm(5) As Single
+            Dim ID_p(5), ID_mod(5), ID_len(5) As Single
             Dim id_i(4) As Single
             Dim id_order(5) As Integer
             ' Windows overlap by two and the last one ends at chromnum; with 10, k runs 1 to 4
@@ -31,12 +31,12 @@ Module Module2
                     ID_p(j) = (k - 1) * 2 + j
                     ' The 0.001 keeps the arm ratio finite when a short arm is zero.
                     ID_mod(j) = (Module1.longarm(id(j)) / (Module1.shortarm(id(j)) + 0.001)) / Module1.summod * Paintform.TrackBar2.Value / Paintform.TrackBar1.Value
-                    shortarm(j) = (Module1.longarm(id(j)) + Module1.shortarm(id(j))) / Module1.sumarm
+                    ID_len(j) = (Module1.longarm(id(j)) + Module1.shortarm(id(j))) / Module1.sumarm
                     id_order(j) = j
                 Next j
-                id_i(1) = Math.Pow((ID_mod(1) - ID_mod(2)) ^ 2 + (shortarm(1) - shortarm(2)) ^ 2, 0.5) + Math.Pow((ID_mod(3) - ID_mod(4)) ^ 2 + (shortarm(3) - shortarm(4)) ^ 2, 0.5) ' 1-2, 3-4
-                id_i(2) = Math.Pow((ID_mod(1) - ID_mod(3)) ^ 2 + (shortarm(1) - shortarm(3)) ^ 2, 0.5) + Math.Pow((ID_mod(2) - ID_mod(4)) ^ 2 + (shortarm(2) - shortarm(4)) ^ 2, 0.5) ' 1-3, 2-4
-                id_i(3) = Math.Pow((ID_mod(1) - ID_mod(4)) ^ 2 + (shortarm(1) - shortarm(4)) ^ 2, 0.5) + Math.Pow((ID_mod(2) - ID_mod(3)) ^ 2 + (shortarm(2) - shortarm(3)) ^ 2, 0.5) ' 1-4, 2-3
+                id_i(1) = Math.Pow((ID_mod(1) - ID_mod(2)) ^ 2 + (ID_len(1) - ID_len(2)) ^ 2, 0.5) + Math.Pow((ID_mod(3) - ID_mod(4)) ^ 2 + (ID_len(3) - ID_len(4)) ^ 2, 0.5) ' 1-2, 3-4
+                id_i(2) = Math.Pow((ID_mod(1) - ID_mod(3)) ^ 2 + (ID_len(1) - ID_len(3)) ^ 2, 0.5) + Math.Pow((ID_mod(2) - ID_mod(4)) ^ 2 + (ID_len(2) - ID_len(4)) ^ 2, 0.5) ' 1-3, 2-4
+                id_i(3) = Math.Pow((ID_mod(1) - ID_mod(4)) ^ 2 + (ID_len(1) - ID_len(4)) ^ 2, 0.5) + Math.Pow((ID_mod(2) - ID_mod(3)) ^ 2 + (ID_len(2) - ID_len(3)) ^ 2, 0.5) ' 1-4, 2-3
 
                 ' Only entries 1 to 3 are sorted, so id_order(1) names the pairing with the least
                 ' total distance.
