@@ -190,10 +190,10 @@ Public Class Form1
         Dim PaintDC As Graphics = e.Graphics
         Dim i, j As Integer
         Dim font As New Font("Black", 10)
-        Dim greenpen As New Pen(Color.Black, 3)
+        Dim scalepen As New Pen(Color.Black, 3)
         ' The bar length is the scale value divided by Staff (units per image pixel), times the
         ' zoom. Example: value 10, Staff 0.5 and picsize 1 give a 20-pixel bar starting at x=10.
-        PaintDC.DrawLine(greenpen, 10, 35, CInt(10 + CType(StaffForm.NumericUpDown1.Value, Single) / Staff * picsize), 35)
+        PaintDC.DrawLine(scalepen, 10, 35, CInt(10 + CType(StaffForm.NumericUpDown1.Value, Single) / Staff * picsize), 35)
         If StaffForm.ListView1.SelectedItems.Count > 0 Then
             ' The first staff entry gets no label drawn.
             If StaffForm.ListView1.SelectedIndices.Item(0) <> 0 Then
@@ -201,7 +201,7 @@ Public Class Form1
             End If
         End If
         PaintDC.DrawString(CType(StaffForm.NumericUpDown1.Value.ToString + StaffForm.ComboBox1.SelectedItem, String), font, drawBrush, 2, 15)
-        font.Dispose() : greenpen.Dispose()
+        font.Dispose() : scalepen.Dispose()
         If MenuItem20.Checked Then
             Dim g As Graphics = e.Graphics
             g.SmoothingMode = SmoothingMode.HighSpeed
@@ -474,10 +474,10 @@ Public Class Form1
         picsize = 1
         Sel = openpicture.ShowDialog
         If Sel = DialogResult.OK Then
-            Dim opentext As System.IO.Stream
-            opentext = System.IO.File.OpenRead(openpicture.FileName)
+            Dim picstream As System.IO.Stream
+            picstream = System.IO.File.OpenRead(openpicture.FileName)
             Picpath = openpicture.FileName
-            Picture.Image = System.Drawing.Bitmap.FromStream(opentext)
+            Picture.Image = System.Drawing.Bitmap.FromStream(picstream)
             Picture.Size = Picture.Image.Size
             picsize = 1
             ' PicArea is the pixel count of the image.
@@ -524,12 +524,11 @@ Public Class Form1
                             ' names not being case-sensitive.
                             Picpath = strline.Replace("PICPATH=", "").Replace(";", "")
                             If IO.File.Exists(Picpath) Then
-                                Dim opentext As System.IO.Stream
-                                opentext = System.IO.File.OpenRead(Picpath)
-                                Picpath = Picpath
+                                Dim picstream As System.IO.Stream
+                                picstream = System.IO.File.OpenRead(Picpath)
                                 ' The stream stays open because a bitmap made from a stream needs
                                 ' that stream for its whole life.
-                                Picture.Image = System.Drawing.Bitmap.FromStream(opentext)
+                                Picture.Image = System.Drawing.Bitmap.FromStream(picstream)
                                 Picture.Size = Picture.Image.Size
                                 picsize = 1
                             End If
