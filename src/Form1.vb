@@ -44,7 +44,7 @@ Public Class Form1
                         ' Each entry line needs a ";" or sl(1) is out of range.
                         sl = strline.Split(New Char() {";"})
                         StaffForm.ListView1.Items.Add(sl(0))
-                        StaffForm.ListView1.Items(StaffForm.ListView1.Items.Count - 1).Tag = CType(sl(1), Object)
+                        StaffForm.ListView1.Items(StaffForm.ListView1.Items.Count - 1).Tag = sl(1)
                         If strline.ToUpper <> "END STARF;" Then strline = ts.ReadLine
                     Loop Until strline Is Nothing OrElse strline.ToUpper = "END STARF;"
                 End If
@@ -322,8 +322,8 @@ Public Class Form1
                 ' A marker whose X or Y is zero counts as unset and is skipped. A point placed
                 ' exactly on the top or left edge is therefore never drawn.
                 If PicPoint(k1).X * PicPoint(k1).Y <> 0 Then
-                    g.DrawLine(PointPen, CType((PicPoint(k1).X * picsize - 2), Single), CType(PicPoint(k1).Y * picsize, Single), CType((PicPoint(k1).X * picsize + 2), Single), CType(PicPoint(k1).Y * picsize, Single))
-                    g.DrawString(Str(k1), myFont, drawBrush, CType(PicPoint(k1).X * picsize, Single), CType(PicPoint(k1).Y * picsize, Single))
+                    g.DrawLine(PointPen, PicPoint(k1).X * picsize - 2, PicPoint(k1).Y * picsize, PicPoint(k1).X * picsize + 2, PicPoint(k1).Y * picsize)
+                    g.DrawString(Str(k1), myFont, drawBrush, PicPoint(k1).X * picsize, PicPoint(k1).Y * picsize)
                 End If
             Next k1
             myFont.Dispose()
@@ -409,9 +409,9 @@ Public Class Form1
                     Else
                         ' Each point is divided by picsize, so the area is measured on the
                         ' unzoomed image rather than on the screen.
-                        DrawSize = CType(lp(0).X / picsize, Single).ToString + "," + CType(lp(0).Y / picsize, Single).ToString
+                        DrawSize = (lp(0).X / picsize).ToString + "," + (lp(0).Y / picsize).ToString
                         For i = 1 To ln
-                            DrawSize = DrawSize + ";" + CType(lp(i).X / picsize, Single).ToString + "," + CType(lp(i).Y / picsize, Single).ToString
+                            DrawSize = DrawSize + ";" + (lp(i).X / picsize).ToString + "," + (lp(i).Y / picsize).ToString
                         Next
                         ' The area comes back in squared image pixels, so the scale factor is
                         ' applied twice. Example: 400 px² with Staff 0.5 gives 100.
@@ -925,14 +925,12 @@ Public Class Form1
     End Sub
 
     Private Sub MenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem19.Click
-        Dim bx As Boolean = True
-        MenuItem19.Checked = MenuItem19.Checked Xor bx
+        MenuItem19.Checked = Not MenuItem19.Checked
         Picture.Refresh()
     End Sub
 
     Private Sub MenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem20.Click
-        Dim bx As Boolean = True
-        MenuItem20.Checked = MenuItem20.Checked Xor bx
+        MenuItem20.Checked = Not MenuItem20.Checked
         Picture.Refresh()
     End Sub
 
@@ -1065,15 +1063,12 @@ Public Class Form1
     End Sub
 
     Private Sub MenuItem30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem30.Click
-        Dim bx As Boolean = True
-        ' Xor with True flips the menu check and the window's TopMost together.
-        MenuItem30.Checked = MenuItem30.Checked Xor bx
-        Me.TopMost = Me.TopMost Xor bx
+        MenuItem30.Checked = Not MenuItem30.Checked
+        Me.TopMost = Not Me.TopMost
     End Sub
 
     Private Sub MenuItem31_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem31.Click
-        Dim bx As Boolean = True
-        MenuItem31.Checked = MenuItem31.Checked Xor bx
+        MenuItem31.Checked = Not MenuItem31.Checked
         Picture.Refresh()
     End Sub
 

@@ -208,17 +208,12 @@ Public Class Form4
 
 
     Private Sub MenuItem12_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem12.Click
-        Dim Istrue As Boolean = True
-
-        ' Xor with True toggles the check mark.
-        MenuItem12.Checked = MenuItem12.Checked Xor Istrue
+        MenuItem12.Checked = Not MenuItem12.Checked
         Panel1.Refresh()
     End Sub
 
     Private Sub MenuItem13_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem13.Click
-        Dim Istrue As Boolean = True
-
-        MenuItem13.Checked = MenuItem13.Checked Xor Istrue
+        MenuItem13.Checked = Not MenuItem13.Checked
         Panel1.Refresh()
     End Sub
 
@@ -233,8 +228,7 @@ Public Class Form4
     End Sub
 
     Private Sub MenuItem15_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem15.Click
-        Dim Istrue As Boolean = True
-        MenuItem15.Checked = MenuItem15.Checked Xor Istrue
+        MenuItem15.Checked = Not MenuItem15.Checked
         Panel1.Refresh()
     End Sub
 
@@ -391,10 +385,9 @@ Public Class Form4
     End Sub
 
     Private Sub MenuItem16_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem16.Click
-        Dim Istrue As Boolean = True
-        MenuItem16.Checked = MenuItem16.Checked Xor Istrue
+        MenuItem16.Checked = Not MenuItem16.Checked
         ' This toggles whether this window stays on top.
-        Me.TopMost = Me.TopMost Xor Istrue
+        Me.TopMost = Not Me.TopMost
     End Sub
 
 End Class

@@ -33,7 +33,6 @@ Public Class Form7
 
     Private Sub opentext()
         Dim FileLine As String
-        Dim temp As String
         Dim temparray(4) As String
         Dim dlg As New OpenFileDialog()
         dlg.Filter = "Text Files(*.txt)|*.txt;*.TXT|ALL Files(*.*)|*.*"
@@ -49,12 +48,11 @@ Public Class Form7
                 i = 0
                 Do
                     FileLine = sr.ReadLine  ' Read one line from file 
-                    temp = FileLine
                     ' The final ReadLine returns Nothing, which VB compares equal to "", so it is
                     ' skipped like a blank line.
-                    If temp <> "" Then
+                    If FileLine <> "" Then
                         i = i + 1
-                        temparray = temp.Split(vbTab)
+                        temparray = FileLine.Split(vbTab)
                         Dim j As Integer
                         For j = 1 To 4
                             ' Field 0 is the specimen number and is ignored; rows are numbered by

@@ -150,7 +150,7 @@ Module Module1
     ''' </summary>
     Public Sub ReRange()
         Dim groups As Integer = (num - bchrom - suichrom) \ times
-        Dim old() As Integer = CType(Range.Clone(), Integer())
+        Dim old() As Integer = Range.Clone()
         Dim order(groups), g, m As Integer
         Dim keys(groups) As Single
         For g = 0 To groups - 1
