@@ -140,41 +140,33 @@ Public Class Form7
         ListBox1.SelectedIndex = PollenNUM - 1
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    ''' <summary>
+    ''' Stores the measured value into row of the selected specimen and shows it in box. A text
+    ''' that is not a number is reported and leaves the value as it was.
+    ''' </summary>
+    Private Sub StoreValue(ByVal row As Integer, ByVal box As TextBox)
         Try
-            ' A text that is not a number is reported and leaves the value as it was.
-            Pollen(1, ListBox1.SelectedIndex + 1) = TextBoxPollen.Text
-            TextBox1.Text = TextBoxPollen.Text
+            Pollen(row, ListBox1.SelectedIndex + 1) = TextBoxPollen.Text
+            box.Text = TextBoxPollen.Text
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        StoreValue(1, TextBox1)
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Try
-            Pollen(2, ListBox1.SelectedIndex + 1) = TextBoxPollen.Text
-            TextBox2.Text = TextBoxPollen.Text
-        Catch ex As Exception
-            MsgBox(ex.Message)
-        End Try
+        StoreValue(2, TextBox2)
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Try
-            Pollen(3, ListBox1.SelectedIndex + 1) = TextBoxPollen.Text
-            TextBox3.Text = TextBoxPollen.Text
-        Catch ex As Exception
-            MsgBox(ex.Message)
-        End Try
+        StoreValue(3, TextBox3)
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Try
-            Pollen(4, ListBox1.SelectedIndex + 1) = TextBoxPollen.Text
-            TextBox4.Text = TextBoxPollen.Text
-        Catch ex As Exception
-            MsgBox(ex.Message)
-        End Try
+        StoreValue(4, TextBox4)
     End Sub
 
     Private Sub Form7_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
